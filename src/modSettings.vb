@@ -18,8 +18,8 @@ Module modSettings
     Public Sub UpdateSettings()
         If My.Settings.UpgradeRequired Then
             My.Settings.Upgrade()
+            ' Saved on exit with the other settings.
             My.Settings.UpgradeRequired = False
-            My.Settings.Save()
         End If
     End Sub
 
@@ -44,7 +44,9 @@ Module modSettings
     Public Sub LanguageSet()
         Dim oCulture As CultureInfo = New CultureInfo("de-DE")
 
-        If LanguageGet() = "english" Then
+        ' An unset language is stored as German.
+        My.Settings.Language = LanguageGet()
+        If My.Settings.Language = "english" Then
             oCulture = New CultureInfo("en-US")
         End If
         Thread.CurrentThread.CurrentCulture = oCulture
