@@ -208,7 +208,7 @@ Public Class frmSDList
                     ' exported.
                     Try
                         sText = "BackupCreate"
-                        sImport = Split(sFullFile, "\")
+                        sImport = Split(sFullFile, Path.DirectorySeparatorChar)
                         ' The backup name is the current date and time followed by the original
                         ' file name, so repeat saves of one file get separate copies.
                         Dim sCopyToName As String = Format(Now, "yyyy-MM-dd") & "_" & Format(Now, "hh_mm_ss") & "_" & sImport(UBound(sImport))
@@ -270,7 +270,7 @@ Public Class frmSDList
         End Try
     End Sub
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click
+    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton5.Click, RefreshViewToolStripMenuItem.Click
         FileListRefresh()
     End Sub
 
@@ -282,8 +282,8 @@ Public Class frmSDList
             sText = "GetSDPath"
             Dim sPath As String
             sPath = My.Settings.SDPath
-            ' With no saved folder, the root of drive C is searched.
-            If sPath.Trim = "" Then sPath = "C:\"
+            ' With no saved folder, the root of the program's drive is searched.
+            If sPath.Trim = "" Then sPath = Path.GetPathRoot(DirApplication)
 
             sText = "FilesLoad"
             iCounter = Files_Load(sPath)
