@@ -32,7 +32,8 @@ Module TestSupport
                     oBox.Invoke(Sub()
                                     Messages.Add(String.Join("|", oBox.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).
                                         Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(oBox)))))
-                                    oBox.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = sButton).PerformClick()
+                                    Dim oButton As Button = oBox.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = sButton)
+                                    If oButton Is Nothing Then oBox.Close() Else oButton.PerformClick()
                                 End Sub)
                     Thread.Sleep(300)
                 Next
