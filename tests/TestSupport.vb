@@ -54,7 +54,7 @@ Module TestSupport
         aHead(23) = CStr(iHeartRate)
         Dim oLines As New List(Of String) From {String.Join("/", aHead)}
         For i As Integer = 0 To 3499
-            oLines.Add(CStr(If(i Mod 100 = 20, 400, 0) + (i Mod 7)))
+            oLines.Add(CStr(800 + If(i Mod 100 = 20, 300, 0) + (i Mod 7)))
         Next
         Directory.CreateDirectory(sFolder)
         Dim sFile As String = Path.Combine(sFolder, sName)
