@@ -1072,17 +1072,17 @@ Public Class frmECGSingle
         Dim idxTo As Integer = mPrintPages(mPrintPageCurrent).idxTo
         ECG_CurvesShow(idxFrom, idxTo)
         ECG_MoveTopLeft_ByIndex(idxFrom)
+        Dim txtLabelPage As ZedGraph.TextObj
+        txtLabelPage = zgPrint.GraphPane.GraphObjList(cTxtPrintPage)
+        If Not txtLabelPage Is Nothing Then
+            txtLabelPage.Text = modSettings.ResourceStringGet("PrintPageNum").Trim & " " & mPrintPageCurrent & "/" & mPrintPages.GetUpperBound(0)
+        End If
         ' The upper bound equals the page count because slot 0 is unused.
         If mPrintPageCurrent < mPrintPages.GetUpperBound(0) Then
             ev.HasMorePages = True
         Else
             ev.HasMorePages = False
             mPrintPageCurrent = 0
-        End If
-        Dim txtLabelPage As ZedGraph.TextObj
-        txtLabelPage = zgPrint.GraphPane.GraphObjList(cTxtPrintPage)
-        If Not txtLabelPage Is Nothing Then
-            txtLabelPage.Text = modSettings.ResourceStringGet("PrintPageNum").Trim & " " & mPrintPageCurrent & "/" & mPrintPages.GetUpperBound(0)
         End If
         zgPrint.GraphPane.Draw(ev.Graphics)
     End Sub

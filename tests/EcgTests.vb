@@ -74,6 +74,35 @@ Public Class EcgTests
     End Sub
 
     <Fact>
+    Public Sub PrintPreviewNumbersEveryPageAndStartsAgainAtOne()
+        ' A 28 s recording with high beats, two pages at 25 mm/s.
+        Dim iID As Integer = PatientWithEcgs("Druck", 0)
+        modDatabase.PatientECG_SaveFileToDB(iID, EcgFileWrite(Path.GetTempPath(), "t.ecg", 1765000000, "Befund", 60, 600))
+        Dim aECG() As modDatabase.t_PatientECG = Nothing
+        modDatabase.PatientECG_GetAllFromDB(iID, aECG)
+        Using oSingle As New frmECGSingle, oPage As New Bitmap(827, 1169), oGraphics As Graphics = Graphics.FromImage(oPage)
+            oSingle.ZedGraph_ShowGraph(iID, aECG(1).ID)
+            oSingle.Show()
+            ' Without a printer the preview window only reports that none is installed.
+            If Printing.PrinterSettings.InstalledPrinters.Count = 0 Then Answer("OK")
+            oSingle.ECG_PrintOut(True)
+            Dim zgPrint As ZedGraphControl = CType(GetType(frmECGSingle).GetField("zgPrint", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oSingle), ZedGraphControl)
+            ' The document's pages are drawn onto a bitmap twice, as the preview and then the printer would.
+            Dim oLabels As New List(Of String)
+            For iRun As Integer = 1 To 2
+                Dim oArgs As Printing.PrintPageEventArgs
+                Do
+                    oArgs = New Printing.PrintPageEventArgs(oGraphics, New Rectangle(40, 40, 747, 1089), New Rectangle(0, 0, 827, 1169), Nothing)
+                    CallPrivate(oSingle, "zgPrint_PrintPage", zgPrint.PrintDocument, oArgs)
+                    oLabels.Add(CType(zgPrint.GraphPane.GraphObjList("TextLabelPrintPage"), TextObj).Text)
+                Loop While oArgs.HasMorePages
+            Next
+            Assert.Equal({"Seite 1/2", "Seite 2/2", "Seite 1/2", "Seite 2/2"}, oLabels)
+            Application.OpenForms.OfType(Of PrintPreviewDialog).ToList().ForEach(Sub(f) f.Close())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PointListsSplitIntoRowsStartingAtZero()
         Dim sData As String = String.Join(vbCrLf, Enumerable.Range(0, 3500).Select(Function(i) CStr(i Mod 50)))
         Dim oEvery5 As PointPairList = modZEDGraph.StringToPointPairList(sData, 5)

@@ -43,7 +43,7 @@ Module TestSupport
     End Sub
 
     ''' <summary>Writes an .ecg file of 3500 samples (28 s at 125 per second).</summary>
-    Public Function EcgFileWrite(sFolder As String, sName As String, iSeconds As Integer, sEval As String, iHeartRate As Integer) As String
+    Public Function EcgFileWrite(sFolder As String, sName As String, iSeconds As Integer, sEval As String, iHeartRate As Integer, Optional iSpike As Integer = 300) As String
         Dim aHead(23) As String
         For i As Integer = 0 To 23
             aHead(i) = "0"
@@ -54,7 +54,7 @@ Module TestSupport
         aHead(23) = CStr(iHeartRate)
         Dim oLines As New List(Of String) From {String.Join("/", aHead)}
         For i As Integer = 0 To 3499
-            oLines.Add(CStr(800 + If(i Mod 100 = 20, 300, 0) + (i Mod 7)))
+            oLines.Add(CStr(800 + If(i Mod 100 = 20, iSpike, 0) + (i Mod 7)))
         Next
         Directory.CreateDirectory(sFolder)
         Dim sFile As String = Path.Combine(sFolder, sName)
