@@ -9,7 +9,7 @@ Public Class frmECGList
     ''' <summary>
     ''' The "ECG_&lt;id&gt;" tag of the highlighted pane, set on mouse up.
     ''' </summary>
-    Private mPaneActiveTag As String
+    Private mPaneActiveTag As String = ""
     Private mPatientID As Integer
 
     Public Sub New()
@@ -78,6 +78,7 @@ Public Class frmECGList
 
         If ResetToDefault Then
             mZedGraph_Initialized = False
+            If Not mZedGraph_PaneGraphics Is Nothing Then mZedGraph_PaneGraphics.Dispose()
             mZedGraph_PaneGraphics = Nothing
             mZedGraph_PaneGraphHeight = 0
         End If
@@ -114,6 +115,7 @@ Public Class frmECGList
                 mZedGraph_PaneGraphHeight = mZedGraph_PaneGraphHeight + myPane.Rect.Height
             Next
             'for OldLayout
+            If Not Me.mZedGraph_PaneGraphics Is Nothing Then Me.mZedGraph_PaneGraphics.Dispose()
             Me.mZedGraph_PaneGraphics = Me.CreateGraphics
             Me.ZedGraphControl1.MasterPane.SetLayout(Me.mZedGraph_PaneGraphics, ZedGraph.PaneLayout.SingleColumn)
             Me.ZedGraph_ResizeToForm()
@@ -271,6 +273,7 @@ Public Class frmECGList
         Me.ZedGraphControl1.MasterPane().PaneList.Clear()
         Me.ZedGraphControl1.MasterPane.Margin.All = 5
         Me.mZedGraph_PaneGraphHeight = 0
+        If Not Me.mZedGraph_PaneGraphics Is Nothing Then Me.mZedGraph_PaneGraphics.Dispose()
         Me.mZedGraph_PaneGraphics = Me.CreateGraphics
         Me.ZedGraphControl1.MasterPane.SetLayout(Me.mZedGraph_PaneGraphics, ZedGraph.PaneLayout.SingleColumn)
         Call ZedGraph_ResizeToForm(True)
@@ -398,8 +401,8 @@ Public Class frmECGList
         Dim myPaneLast As ZedGraph.GraphPane
         myPaneLast = ZedGraph_FindPaneByTag(Me.mPaneActiveTag)
         If Not myPaneLast Is Nothing Then
-            ' If the click misses every pane, the old highlight is removed, but mPaneActiveTag
-            ' keeps the old tag. Single view and delete then still act on that ECG.
+            ' If the click misses every pane, the old highlight is removed and mPaneActiveTag is
+            ' cleared below, so single view and delete act on no ECG.
             myPaneLast.Fill = New ZedGraph.Fill(Color.FromArgb(255, 255, 255))
         End If
 
@@ -412,6 +415,8 @@ Public Class frmECGList
         myPane = Me.ZedGraphControl1.MasterPane.FindPane(mousePt)
 
         If myPane Is Nothing Then
+            Me.mPaneActiveTag = ""
+            Me.ZedGraphControl1.Invalidate()
             Exit Function
         End If
 

@@ -245,7 +245,7 @@ Public Class frmPatientList
         With frmECGList
 
             .Show(Me)
-            .ECG_ShowAll(iID, False)
+            .ECG_ShowAll(iID, True)
 
         End With
 

@@ -14,6 +14,9 @@ Public Class EcgTests
             Assert.Equal(3, oPanes.Count)
             Assert.Contains("Befund 2", CType(oPanes(1).GraphObjList(0), TextObj).Text)
             Assert.Contains("62 /min", CType(oPanes(1).GraphObjList(0), TextObj).Text)
+            ' Delete from the context menu before any pane is selected deletes nothing.
+            CallPrivate(oList, "MenuDeleteECG", Nothing, EventArgs.Empty)
+            Assert.Equal(3, oPanes.Count)
 
             Dim oCenter As PointF = New PointF(oPanes(1).Rect.X + oPanes(1).Rect.Width / 2, oPanes(1).Rect.Y + oPanes(1).Rect.Height / 2)
             CallPrivate(oList, "ZedGraphControl1_MouseUpEvent", oList.ZedGraphControl1, New MouseEventArgs(MouseButtons.Left, 1, CInt(oCenter.X), CInt(oCenter.Y), 0))
@@ -28,6 +31,23 @@ Public Class EcgTests
             Assert.Equal(2, oList.ZedGraphControl1.MasterPane.PaneList.Count)
             Dim aECG() As modDatabase.t_PatientECG = Nothing
             Assert.Equal(2, modDatabase.PatientECG_GetAllFromDB(iID, aECG))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ListFromPatientListShowsOnlyTheChosenPatient()
+        Dim iFirst As Integer = PatientWithEcgs("Erste", 2)
+        Dim iSecond As Integer = PatientWithEcgs("Zweite", 1)
+        Using oPatients As New frmPatientList
+            oPatients.Show()
+            For Each iID As Integer In {iFirst, iSecond}
+                oPatients.grdPatients.CurrentCell = oPatients.grdPatients.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = iID).Cells(0)
+                oPatients.ShowECGsToolStripMenuItem.PerformClick()
+            Next
+            Dim oList As frmECGList = Application.OpenForms.OfType(Of frmECGList)().Single()
+            Assert.StartsWith("Zweite", oList.lblPatientCaption.Text)
+            Assert.Equal(1, oList.ZedGraphControl1.MasterPane.PaneList.Count)
+            oList.Close()
         End Using
     End Sub
 
