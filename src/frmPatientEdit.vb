@@ -20,15 +20,15 @@ Public Class frmPatientEdit
 
     '----------------------------------------------------------------------
     ' Kurzbeschreibung: Felder sperren, der Patient wird nur gezeigt und
-    '                   mit btnSave gelöscht
-    ' Parameter:        kein
+    '                   mit btnSave gelöscht; False gibt sie wieder frei
+    ' Parameter:        bLock
     ' Rückgabewert:     kein
     '----------------------------------------------------------------------
-    Public Sub LockFields()
-        mLocked = True
-        Me.txtPatientForename.ReadOnly = True
-        Me.txtPatientSurname.ReadOnly = True
-        Me.dtpPatientBirthday.Enabled = False
+    Public Sub LockFields(Optional bLock As Boolean = True)
+        mLocked = bLock
+        Me.txtPatientForename.ReadOnly = bLock
+        Me.txtPatientSurname.ReadOnly = bLock
+        Me.dtpPatientBirthday.Enabled = Not bLock
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click

@@ -102,6 +102,7 @@ Public Class frmPatientList
             .txtPatientSurname.Text = ""
             ' A new patient starts with today's date as birthday.
             .dtpPatientBirthday.Value = Date.Now
+            .LockFields(False)
             .btnSave.Text = ResourceStringGet("txtSave")
 
             .Show(Me)
@@ -140,6 +141,7 @@ Public Class frmPatientList
             .txtPatientForename.Text = tP.Forename
             .txtPatientSurname.Text = tP.Surname
             .dtpPatientBirthday.Value = tP.Birthday
+            .LockFields(False)
             .btnSave.Text = ResourceStringGet("txtSave")
 
             .Show(Me)
