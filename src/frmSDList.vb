@@ -288,10 +288,10 @@ Public Class frmSDList
             sText = "FilesLoad"
             iCounter = Files_Load(sPath)
 
-            ' When nothing is found, the user is asked to choose the folder.
+            ' When nothing is found, the user is asked to choose the folder, which is then loaded.
             If iCounter = 0 Then
                 sText = "SetSDPath"
-                modSettings.SetSDPath()
+                PathSelectManually()
             End If
 
         Catch ex As Exception
