@@ -152,7 +152,7 @@ Public Class frmECGList
         Dim oPane As New ZedGraph.GraphPane
         Dim myList As New ZedGraph.PointPairList
         Dim myList2 As New ZedGraph.PointPairList
-        Dim srgn_HRV As New Rectangle
+        Dim srgn_PaneSize As New Rectangle
         Dim dMajorY As Double
         Dim dMinorY As Double
         Dim aHeaderSplit() As String
@@ -201,11 +201,11 @@ Public Class frmECGList
 
 
             'reset height
-            srgn_HRV.Height = cZedGraph_GraphHeight
-            srgn_HRV.Width = 100
+            srgn_PaneSize.Height = cZedGraph_GraphHeight
+            srgn_PaneSize.Width = 100
 
             'calculate ECG-Size acc. screen-pixels:
-            .ReSize(Me.mZedGraph_PaneGraphics, srgn_HRV)
+            .ReSize(Me.mZedGraph_PaneGraphics, srgn_PaneSize)
 
 
             'Zeitachse
@@ -340,18 +340,18 @@ Public Class frmECGList
     End Sub
 
     Private Sub ZedGraphControl1_ContextMenuBuilder(ByVal sender As ZedGraph.ZedGraphControl, ByVal menuStrip As System.Windows.Forms.ContextMenuStrip, ByVal mousePt As System.Drawing.Point, ByVal objState As ZedGraph.ZedGraphControl.ContextMenuObjectState) Handles ZedGraphControl1.ContextMenuBuilder
-        Dim AddSingleECG As New System.Windows.Forms.ToolStripMenuItem()
-        With AddSingleECG
+        Dim DeleteECGItem As New System.Windows.Forms.ToolStripMenuItem()
+        With DeleteECGItem
             .Name = "itmName_DeleteECG"
             .Tag = "itmName_DeleteECG"
             .Text = modSettings.ResourceStringGet("ECGDelete")
         End With
 
-        AddHandler AddSingleECG.Click, AddressOf MenuDeleteECG
+        AddHandler DeleteECGItem.Click, AddressOf MenuDeleteECG
         ' The default ZedGraph menu is replaced by the single delete item. It acts on the
         ' highlighted pane in mPaneActiveTag.
         menuStrip.Items.Clear()
-        menuStrip.Items.Add(AddSingleECG)
+        menuStrip.Items.Add(DeleteECGItem)
     End Sub
 
     Private Sub MenuDeleteECG(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -119,7 +119,7 @@ Public Class frmECGSingle
         Dim myCurveBase As ZedGraph.LineItem
         Dim ecgRec As modDatabase.t_PatientECG
         Dim ecgHead() As String
-        Dim posLeft As Double = 72
+        Dim gridDashOn As Double = 72
         Dim patientRec As modDatabase.t_Patient
         If Not modDatabase.Patient_GetFromDB(iPatientID, patientRec) Then
             Exit Sub
@@ -162,12 +162,12 @@ Public Class frmECGSingle
             .MajorTic.Size = 0
             .MajorGrid.Color = mColorGridMajor
             ' DashOff 0 draws the grid lines solid.
-            .MajorGrid.DashOn = posLeft
+            .MajorGrid.DashOn = gridDashOn
             .MajorGrid.DashOff = 0
             .MajorGrid.IsZeroLine = False
             .MajorGrid.IsVisible = True
             .MinorGrid.Color = mColorGridMinor
-            .MinorGrid.DashOn = posLeft
+            .MinorGrid.DashOn = gridDashOn
             .MinorGrid.DashOff = 0
             .MinorGrid.IsVisible = True
         End With
@@ -177,12 +177,12 @@ Public Class frmECGSingle
             .MinorTic.Size = 0
             .MajorTic.Size = 0
             .MajorGrid.Color = mColorGridMajor
-            .MajorGrid.DashOn = posLeft
+            .MajorGrid.DashOn = gridDashOn
             .MajorGrid.DashOff = 0
             .MajorGrid.IsZeroLine = False
             .MajorGrid.IsVisible = True
             .MinorGrid.Color = mColorGridMinor
-            .MinorGrid.DashOn = posLeft
+            .MinorGrid.DashOn = gridDashOn
             .MinorGrid.DashOff = 0
             .MinorGrid.IsVisible = True
         End With
@@ -358,7 +358,7 @@ Public Class frmECGSingle
     ''' 25 mm/s with a 1000 × 600 pixel chart: X runs 0..1100 (1000 plus 10 %) and the Y span is 600
     ''' × 2.3 = 1380 below the top. At 50 mm/s both halve, to 550 and 690.
     ''' </summary>
-    Private Sub Grid_Resize2()
+    Private Sub Grid_Resize()
         Dim pane As ZedGraph.GraphPane
         Dim scaleCorrection As Double
         pane = zgView.GraphPane
@@ -406,11 +406,11 @@ Public Class frmECGSingle
         Dim setRange As Long
         ecgSecStepsUsed = xRange \ CLng(mPointListECG.Count / 28)
         If ecgSecStepsUsed < 1 Then ecgSecStepsUsed = 1
-        ' The range is first snapped to whole chunks. Grid_Resize2 then recomputes it from the
+        ' The range is first snapped to whole chunks. Grid_Resize then recomputes it from the
         ' pixel width, so the chunk count is taken again below.
         setRange = ecgSecStepsUsed * (mPointListECG.Count / 28)
         zgView.GraphPane.XAxis.Scale.Max = setRange
-        Grid_Resize2()
+        Grid_Resize()
         xRange = CLng(zgView.GraphPane.XAxis.Scale.Max - zgView.GraphPane.XAxis.Scale.Min)
         ecgSecStepsUsed = xRange \ CLng(mPointListECG.Count / 28)
         If ecgSecStepsUsed <= 0 Then ecgSecStepsUsed = 1
@@ -626,7 +626,7 @@ Public Class frmECGSingle
     ''' <summary>
     ''' Sets the on-screen grid steps. With 28000 points at 25 mm/s, maxRange is 1000, the X steps
     ''' are 40 and 200, and the Y steps 80 and 400. The X maximum set here, 1000 × Int(175 / 25) =
-    ''' 7000, is replaced by Grid_Resize2.
+    ''' 7000, is replaced by Grid_Resize.
     ''' </summary>
     Private Sub ZedGraph_CurveScale(ByVal millimeterPerSecond As Double)
         If millimeterPerSecond <= 0 Then Exit Sub
@@ -677,7 +677,7 @@ Public Class frmECGSingle
             .Scale.MinorStep = minTick * 2
         End With
         zgView.AxisChange()
-        Grid_Resize2()
+        Grid_Resize()
         zgView.Refresh()
     End Sub
     ''' <summary>
