@@ -151,7 +151,6 @@ Public Class frmECGList
     Private Function ZedGraph_GraphAdd(iECGID As Long, sHeader As String, sPointList As String) As ZedGraph.GraphPane
         Dim oPane As New ZedGraph.GraphPane
         Dim myList As New ZedGraph.PointPairList
-        Dim myList2 As New ZedGraph.PointPairList
         Dim srgn_PaneSize As New Rectangle
         Dim dMajorY As Double
         Dim dMinorY As Double
@@ -281,7 +280,6 @@ Public Class frmECGList
     End Sub
 
     Private Sub ZedGraph_ResizeToForm(Optional bInit As Boolean = False)
-        Dim rgn_NewPos As New Rectangle
 
         With Me.VScrollBar1
             If bInit Then

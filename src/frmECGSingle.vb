@@ -467,7 +467,6 @@ Public Class frmECGSingle
                 ecgSecLabel += ecgSecStepsUsed
             End If
         Next ecgSec
-        myCurve = Nothing
         ' Curve 0 is the pulse re-added above and the last curve is the lowest row, so the scroll
         ' range covers both with 50 units to spare.
         myCurve = zgView.GraphPane.CurveList(0)
@@ -475,7 +474,6 @@ Public Class frmECGSingle
             myCurve.GetRange(Nothing, Nothing, Nothing, ptPosHigh, False, False, zgView.GraphPane)
             zgView.ScrollMaxY = ptPosHigh + 50
         End If
-        myCurve = Nothing
         myCurve = zgView.GraphPane.CurveList(zgView.GraphPane.CurveList.Count - 1)
         If myCurve IsNot Nothing Then
             myCurve.GetRange(Nothing, Nothing, ptPosLow, Nothing, False, False, zgView.GraphPane)
@@ -527,7 +525,6 @@ Public Class frmECGSingle
     ''' the previous name stays.
     ''' </summary>
     Private Sub ZedGraph_SaveImage()
-        Dim SaveFileDialog1 As New System.Windows.Forms.SaveFileDialog
         Dim patientRec As modDatabase.t_Patient
         If modDatabase.Patient_GetFromDB(mPatientID, patientRec) Then
             zgView.SaveFileDialog.FileName = patientRec.Surname & ", " & patientRec.Forename
@@ -634,7 +631,7 @@ Public Class frmECGSingle
         Dim minGridDashOn As Double
         Dim colorMajor As Color
         Dim colorMinor As Color
-        scaleMajorMinor = CDbl(175 / millimeterPerSecond)
+        scaleMajorMinor = 175 / millimeterPerSecond
         colorMinor = mColorGridMinor
         colorMajor = mColorGridMajor
         Dim maxRange As Double
@@ -785,7 +782,6 @@ Public Class frmECGSingle
         If Not IsPrintPreview Then
 
             Dim pdResult As DialogResult
-            pdResult = Nothing
             pdResult = PrintDialog1.ShowDialog(Me)
             If pdResult = DialogResult.Cancel Then
                 Exit Sub
