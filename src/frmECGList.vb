@@ -100,7 +100,7 @@ Public Class frmECGList
         If lECGCount <= 0 Then
             'error
             Me.ZedGraphControl1.ResumeLayout()
-            MessageBox.Show(modSettings.ResourceStringGet("msgNoEcgDataToShow"), "ECGViewer")
+            MessageBox.Show(modSettings.ResourceStringGet("msgNoEcgDataToShow"), modCommon.cMsgCaption)
             Exit Function
         End If
         Try
@@ -120,7 +120,7 @@ Public Class frmECGList
             Me.ZedGraphControl1.MasterPane.SetLayout(Me.mZedGraph_PaneGraphics, ZedGraph.PaneLayout.SingleColumn)
             Me.ZedGraph_ResizeToForm()
         Catch ex As Exception
-            MessageBox.Show(ex.Message, "ECGViewer")
+            MessageBox.Show(ex.Message, modCommon.cMsgCaption)
         End Try
         Me.ZedGraphControl1.ResumeLayout()
         Return lECGCount
@@ -362,7 +362,7 @@ Public Class frmECGList
         'get ECG
         iECGID = Val(Me.mPaneActiveTag.Replace("ECG_", ""))
         If iECGID > 0 Then
-            DeleteConfirm = MessageBox.Show(modSettings.ResourceStringGet("msgECGDelete"), "ECGViewer", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
+            DeleteConfirm = MessageBox.Show(modSettings.ResourceStringGet("msgECGDelete"), modCommon.cMsgCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
             bDoDelete = (DeleteConfirm = System.Windows.Forms.DialogResult.Yes)
         End If
 

@@ -391,7 +391,7 @@ Public Class frmPatientList
 
         If Not File.Exists(sFile) Then
             ' A missing manual shows a message rather than letting Process.Start fail.
-            MessageBox.Show(ResourceStringGet("ErrorFileNotFound"), "ECGViewer")
+            MessageBox.Show(ResourceStringGet("ErrorFileNotFound"), modCommon.cMsgCaption)
         Else
             System.Diagnostics.Process.Start(sFile)
         End If

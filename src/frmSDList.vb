@@ -26,7 +26,7 @@ Public Class frmSDList
             Me.ToolStripButton3.Visible = False
 
         Catch ex As Exception
-            MessageBox.Show(sText & vbNewLine & ex.Message, "ECGViewer")
+            MessageBox.Show(sText & vbNewLine & ex.Message, modCommon.cMsgCaption)
         End Try
 
     End Sub
@@ -51,7 +51,7 @@ Public Class frmSDList
             End If
 
         Catch ex As Exception
-            MessageBox.Show(sText & vbNewLine & ex.Message, "ECGViewer")
+            MessageBox.Show(sText & vbNewLine & ex.Message, modCommon.cMsgCaption)
         End Try
     End Sub
 
@@ -114,7 +114,7 @@ Public Class frmSDList
             Next
 
         Catch ex As Exception
-            MessageBox.Show(sText & vbNewLine & ex.Message, "ECGViewer")
+            MessageBox.Show(sText & vbNewLine & ex.Message, modCommon.cMsgCaption)
             ' On a load error the whole window is closed, not only the list.
             Me_Close()
         Finally
@@ -147,7 +147,7 @@ Public Class frmSDList
             End With
 
         Catch ex As Exception
-            MessageBox.Show(sText & vbNewLine & ex.Message, "ECGViewer")
+            MessageBox.Show(sText & vbNewLine & ex.Message, modCommon.cMsgCaption)
         End Try
     End Sub
 
@@ -214,7 +214,7 @@ Public Class frmSDList
                         Dim sCopyToName As String = Format(Now, "yyyy-MM-dd") & "_" & Format(Now, "hh_mm_ss") & "_" & sImport(UBound(sImport))
                         System.IO.File.Copy(sFullFile, sBackup & sCopyToName, True)
                     Catch ex As Exception
-                        MessageBox.Show(sText & vbNewLine & ex.Message, "ECGViewer")
+                        MessageBox.Show(sText & vbNewLine & ex.Message, modCommon.cMsgCaption)
                     End Try
 
                     sText = "Remember"
@@ -239,7 +239,7 @@ Public Class frmSDList
             Erase sImport, sExport
 
         Catch ex As Exception
-            MessageBox.Show(sText & vbNewLine & ex.Message, "ECGViewer")
+            MessageBox.Show(sText & vbNewLine & ex.Message, modCommon.cMsgCaption)
         Finally
             ' The form closes on success and on error alike.
             Me_Close()
@@ -266,7 +266,7 @@ Public Class frmSDList
             End If
 
         Catch ex As Exception
-            MessageBox.Show(sText & vbNewLine & ex.Message, "ECGViewer")
+            MessageBox.Show(sText & vbNewLine & ex.Message, modCommon.cMsgCaption)
         End Try
     End Sub
 
@@ -295,7 +295,7 @@ Public Class frmSDList
             End If
 
         Catch ex As Exception
-            MessageBox.Show(sText & vbNewLine & ex.Message, "ECGViewer")
+            MessageBox.Show(sText & vbNewLine & ex.Message, modCommon.cMsgCaption)
         End Try
     End Sub
 
@@ -325,7 +325,7 @@ Public Class frmSDList
                 End If
             Next
         Catch ex As Exception
-            MessageBox.Show(sText & vbNewLine & ex.Message, "ECGViewer")
+            MessageBox.Show(sText & vbNewLine & ex.Message, modCommon.cMsgCaption)
         Finally
             ' The flag toggles even after an error, so the next call does the opposite.
             mSelectAll = Not mSelectAll
