@@ -25,8 +25,8 @@ Public Class PatientTests
             Assert.Equal(iCount + 1, oList.grdPatients.RowCount)
             Assert.Equal((iCount + 1) & " Patienten", oList.ToolStripStatusLabelPatients.Text)
 
-            ' The list is sorted by surname, so Zander is the last row.
-            oList.grdPatients.CurrentCell = oList.grdPatients.Rows(oList.grdPatients.RowCount - 1).Cells(0)
+            ' Other tests store patients too (such as Zweite), so the row is found by surname.
+            oList.grdPatients.CurrentCell = oList.grdPatients.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(2).Value) = "Zander").Cells(0)
             Dim iID As Integer = CInt(oList.grdPatients.CurrentRow.Cells(0).Value)
             oList.ToolStripButton8.PerformClick()
             oEdit = EditForm()
