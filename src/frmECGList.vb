@@ -326,14 +326,18 @@ Public Class frmECGList
     End Sub
 
     Private Sub ToolStripButtonPrint_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButtonPrint.Click
+        ' Mono's preview keeps its controller on the document, so each print and preview starts on a new one.
+        Me.ZedGraphControl1.PrintDocument = Nothing
         Me.ZedGraphControl1.DoPrint()
     End Sub
 
     Private Sub ToolStripMenuItemPrint_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItemPrint.Click
+        Me.ZedGraphControl1.PrintDocument = Nothing
         Me.ZedGraphControl1.DoPrint()
     End Sub
 
     Private Sub ToolStripMenuItemPrintPreview_Click(sender As Object, e As System.EventArgs) Handles ToolStripMenuItemPrintPreview.Click
+        Me.ZedGraphControl1.PrintDocument = Nothing
         Me.ZedGraphControl1.DoPrintPreview()
     End Sub
 
